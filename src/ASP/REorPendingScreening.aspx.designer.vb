@@ -6,6 +6,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
     Public Class bloodbank_reorpendingscreening_aspx
         Inherits Global.BloodBank_REorPendingScreening
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared initialized As Boolean
         Private Shared stringResource As Object
@@ -1017,7 +1018,7 @@ Namespace ASP
             UPDpanel = control
             control.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControlUpdatePanelContent))
             control.ID = "UPDpanel"
-            CType(control, IAttributeAccessor).SetAttribute("style", "width: 100%; height: 100%; box-sizing:border-box;")
+            If TypeOf control Is IAttributeAccessor Then CType(control, IAttributeAccessor).SetAttribute("style", "width: 100%; height: 100%; box-sizing:border-box;")
             result = control
             Return result
         End Function
