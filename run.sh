@@ -23,6 +23,7 @@ setup() {
     PGPASSWORD=bloodbank psql -h 127.0.0.1 -U bloodbank -d bloodbank -q -v ON_ERROR_STOP=1 -f db/schema.sql
     if [ -f package.json ]; then npm install --no-audit --no-fund; fi
     dotnet build src/App.vbproj
+    dotnet build stubs/SignIn.vbproj
 }
 
 serve() {

@@ -1,30 +1,10 @@
 Imports Cylaza.Mediware.CAS.Core
 Imports Cylaza.Mediware.CAS.Domain
-Imports Npgsql
 
 ' The business layer's rules against the real database; each test makes its own hospital and rows.
 Public Class BloodBankBLLTests
-    Private ReadOnly hoCode As String = "T" & Guid.NewGuid().ToString("N").Substring(0, 12)
+    Private ReadOnly hoCode As String = NewCode()
     Private ReadOnly bll As New BloodBankBLL
-
-    Private Sub Execute(ByVal sql As String, ByVal ParamArray values() As Object)
-        Using connection As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("BloodBank").ConnectionString)
-            connection.Open()
-            Using command As New NpgsqlCommand(sql, connection)
-                For i As Integer = 0 To values.Length - 1
-                    command.Parameters.AddWithValue("p" & i, If(values(i), DBNull.Value))
-                Next
-                command.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
-    Private Sub AddBag(ByVal bagNo As String, ByVal rackCode As String, ByVal status As String, Optional ByVal ho As String = Nothing)
-        Execute("INSERT INTO bb_stock_detail (bcsd_bag_no, bcsd_ho_code, bcsd_rack_code, segment_no, lot_no, blood_group_code, blood_group_name, " &
-                "blood_volume, component_code, component_type_code, component_name, expiry_date, issuestatus) " &
-                "VALUES (@p0, @p1, @p2, 'S1', 'L1', 'A+', 'A Positive', 450, 'PRBC', 'C1', 'Packed Red Cells', DATE '2027-03-31', @p3)",
-                bagNo, If(ho, hoCode), rackCode, status)
-    End Sub
 
     Private Function BagNos(ByVal table As DataTable) As String()
         Return table.Rows.Cast(Of DataRow)().Select(Function(r) r("BagNo").ToString()).ToArray()
@@ -32,10 +12,10 @@ Public Class BloodBankBLLTests
 
     <Fact>
     Public Sub PendingGivesOnlyNeverScreenedBagsAndReScreeningOnlyHeldOnes()
-        AddBag("B1", "R1", Nothing)
-        AddBag("B2", "R1", "H")
-        AddBag("B3", "R1", "Y")
-        AddBag("B4", "R1", "U")
+        AddBag("B1", "R1", Nothing, hoCode)
+        AddBag("B2", "R1", "H", hoCode)
+        AddBag("B3", "R1", "Y", hoCode)
+        AddBag("B4", "R1", "U", hoCode)
 
         Dim pending As DataTable = bll.RePendingScreeingBags("R1", "P", "", hoCode, "", "", "", "", "", "", "")
         Assert.Equal({"B1"}, BagNos(pending))
@@ -46,9 +26,9 @@ Public Class BloodBankBLLTests
 
     <Fact>
     Public Sub BagsOfAnotherHospitalOrRackAreNotReturned()
-        AddBag("B1", "R1", Nothing)
-        AddBag("B2", "R1", Nothing)
-        AddBag("B3", "R2", Nothing)
+        AddBag("B1", "R1", Nothing, hoCode)
+        AddBag("B2", "R1", Nothing, hoCode)
+        AddBag("B3", "R2", Nothing, hoCode)
         AddBag("B4", "R1", Nothing, hoCode & "X")
 
         Assert.Equal({"B1", "B2"}, BagNos(bll.RePendingScreeingBags("R1", "P", "", hoCode, "", "", "", "", "", "", "")))
@@ -59,7 +39,7 @@ Public Class BloodBankBLLTests
 
     <Fact>
     Public Sub InsertReScreeningInfoStoresTheScreeningAndChangesTheBag()
-        AddBag(hoCode, "R1", Nothing)
+        AddBag(hoCode, "R1", Nothing, hoCode)
         Dim screening As New BloodBankReScreeningDto With {.BagNo = hoCode, .ScreenDate = New DateTime(2026, 12, 1), .ScreenedStatus = "H", .Remarks = "on hold", .User = "U1"}
 
         Assert.True(bll.InsertReScreeningInfo(screening, "", hoCode))
