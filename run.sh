@@ -4,7 +4,6 @@
 set -eu
 cd "$(dirname "$0")"
 root=$(pwd)
-export MONO_IOMAP=all
 
 setup() {
     local missing=""
@@ -44,13 +43,11 @@ case "${1:-}" in
     test)
         setup
         serve
+        # wait until the host answers (a .config file gets its 403 once ASP.NET runs)
         for i in $(seq 120); do
             case $(curl -s -o /dev/null -w '%{http_code}' http://127.0.0.1:8080/web.config) in 000|502) sleep 1 ;; *) break ;; esac
         done
-        set +e
         dotnet test tests
-        status=$?
-        exit $status
         ;;
     *)
         echo "usage: $0 start|test" >&2

@@ -15,7 +15,7 @@ Namespace Cylaza.Mediware.CAS.Core
                                GetDateString(Now, "dd/MM/yyyy HH:mm:ss") & " " & message & vbCrLf & ex.ToString() & vbCrLf)
         End Sub
 
-        Public Sub RunScript(ByVal page As Page, ByVal script As String, Optional ByVal addScriptTag As Boolean = False)
+        Public Sub RunScript(ByVal page As Page, ByVal script As String, ByVal addScriptTag As Boolean)
             If addScriptTag Then
                 script = "$(document).ready(function() {   " & script & "});"
             End If
