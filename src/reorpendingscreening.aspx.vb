@@ -204,7 +204,7 @@ Partial Class BloodBank_REorPendingScreening
 
             ElseIf chkScreeningNotOkay.Checked = True Then
                 screenScreentningDto.ScreenedStatus = "U"
-                screenScreentningDto.Remarks = "Bag Marked as unuseful on " & gen.GetDateString(Now.Date, "dd/MM/yyyy") & ", Reason : " & txtRemarks.Value.Trim
+                screenScreentningDto.Remarks = "Bag Marked as unuseful on " & gen.GetDateString(Now.Date, "dd/MM/yyyy") & ", Reason : " & txtReason.Value.Trim
             ElseIf chkHold.Checked = True Then
                 screenScreentningDto.ScreenedStatus = "H"
                 screenScreentningDto.Remarks = "Bag Marked as hold on " & gen.GetDateString(Now.Date, "dd/MM/yyyy") & ", Reason : " & txtHoldReason.Value.Trim

@@ -27,8 +27,17 @@ Public Class PageTests
         Scalar("INSERT INTO bb_lab_technician VALUES (@p0, @p1, @p0)", hoCode, "Tech " & hoCode)
         Scalar("INSERT INTO bb_blood_infection VALUES (@p0 || 'Z', 'zz ' || @p0), (@p0 || 'A', 'aa ' || @p0)", hoCode)
         Scalar("INSERT INTO bb_back_front_type VALUES (@p0 || 'Z', 'zz ' || @p0), (@p0 || 'A', 'aa ' || @p0)", hoCode)
-        Scalar("INSERT INTO bb_hemo_limit SELECT 12.5, 17.5, 350, 450, 350 WHERE NOT EXISTS (SELECT 1 FROM bb_hemo_limit)")
+        Dim addedLimits As Object = Scalar("INSERT INTO bb_hemo_limit SELECT 12.5, 17.5, 350, 450, 350 WHERE NOT EXISTS (SELECT 1 FROM bb_hemo_limit) RETURNING 1")
+        Try
+            OpenFillsTheLists()
+        Finally
+            Scalar("DELETE FROM bb_blood_infection WHERE bic_code IN (@p0 || 'Z', @p0 || 'A')", hoCode)
+            Scalar("DELETE FROM bb_back_front_type WHERE bbfd_code IN (@p0 || 'Z', @p0 || 'A')", hoCode)
+            If addedLimits IsNot Nothing Then Scalar("DELETE FROM bb_hemo_limit")
+        End Try
+    End Sub
 
+    Private Sub OpenFillsTheLists()
         Dim page As New PageClient(hoCode, hoCode)
         Assert.Equal(Today.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), page.Value("txtScreeningDate"))
         Assert.Equal("Tech " & hoCode, page.Value("txtTechnician"))
@@ -90,7 +99,7 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub SaveStoresAHoldThenAPass()
+    Public Sub SaveStoresAHoldThenAPassThenAFailureWithItsReason()
         AddBag(bagNo, "RK", Nothing, hoCode)
         Dim page As New PageClient("U1", hoCode)
         page.Open(BagQuery("P"))
@@ -109,5 +118,13 @@ Public Class PageTests
         Assert.Contains("ShowSuccess();", page.PostBack("btnRegistration", changes))
         Assert.Equal("Y", Scalar("SELECT issuestatus FROM bb_stock_detail WHERE bcsd_bag_no = @p0", bagNo))
         Assert.Equal("Y", Scalar("SELECT bbrs_status FROM bb_rescreening WHERE bbrs_bag_no = @p0 ORDER BY bbrs_id DESC LIMIT 1", bagNo))
+
+        changes("chkScreeningOkay") = Nothing
+        changes("chkScreeningNotOkay") = "on"
+        changes("txtReason") = "clotted"
+        changes("txtRemarks") = "discard"
+        Assert.Contains("ShowSuccess();", page.PostBack("btnRegistration", changes))
+        Assert.Equal("U", Scalar("SELECT issuestatus FROM bb_stock_detail WHERE bcsd_bag_no = @p0", bagNo))
+        Assert.EndsWith(", Reason : clotted", CStr(Scalar("SELECT bcsd_remarks FROM bb_stock_detail WHERE bcsd_bag_no = @p0", bagNo)))
     End Sub
 End Class
