@@ -66,10 +66,10 @@ Partial Class BloodBank_REorPendingScreening
                     End If
                 End If
 
-                RunScript("InsertScreeingBags('" & dsLastBagSummary.Rows(0)("BagNo") & "','" & _
-                          dsLastBagSummary.Rows(0)("SegmentNo") & "','" & dsLastBagSummary.Rows(0)("LotNo") & "','" & dsLastBagSummary.Rows(0)("BloodGroupCode") & "', '" & _
-                          dsLastBagSummary.Rows(0)("BloodGroupName") & "','" & dsLastBagSummary.Rows(0)("BloodVolume") & "','" & dsLastBagSummary.Rows(0)("ComponentCode") & "','" & _
-                          dsLastBagSummary.Rows(0)("ComponetTypeCode") & "', '" & dsLastBagSummary.Rows(0)("ComponentName") & "', '" & dsLastBagSummary.Rows(0)("ExpiryDate") & "', '" & LastbagNumbers & "');", True)
+                RunScript("InsertScreeingBags('" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("BagNo").ToString) & "','" & _
+                          HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("SegmentNo").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("LotNo").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("BloodGroupCode").ToString) & "', '" & _
+                          HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("BloodGroupName").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("BloodVolume").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("ComponentCode").ToString) & "','" & _
+                          HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("ComponetTypeCode").ToString) & "', '" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("ComponentName").ToString) & "', '" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("ExpiryDate").ToString) & "', '" & LastbagNumbers & "');", True)
 
             End If
 

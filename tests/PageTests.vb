@@ -55,10 +55,11 @@ Public Class PageTests
     <Fact>
     Public Sub OpenForAHeldBagFillsItsFieldsSummaryAndHold()
         AddBag(bagNo, "RK", Nothing, hoCode)
+        Scalar("UPDATE bb_stock_detail SET component_name = 'Donor''s ""washed"" cells' WHERE bcsd_bag_no = @p0", bagNo)
         AddScreening(1, "H", "held: recheck")
         Dim page As New PageClient("U1", hoCode)
 
-        Assert.Contains("InsertScreeingBags('" & bagNo & "','S1','L1','A+', 'A Positive','450','PRBC','C1', 'Packed Red Cells', '31/03/2027', " &
+        Assert.Contains("InsertScreeingBags('" & bagNo & "','S1','L1','A+', 'A Positive','450','PRBC','C1', 'Donor\u0027s \""washed\"" cells', '31/03/2027', " &
                         "'Total Screening(s) : 1<br><br>Last Screen Date : 01/11/2026');", page.Open(BagQuery("R")))
         Assert.True(page.IsChecked("chkHold"))
         Assert.Equal("held: recheck", page.Value("txtHoldReason"))
