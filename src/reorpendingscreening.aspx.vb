@@ -138,7 +138,9 @@ Partial Class BloodBank_REorPendingScreening
         ChkInfections.ClearSelection()
         chkScreeningOkay.Checked = False
         chkScreeningNotOkay.Checked = False
-        txtTechnician.Value = ""
+        chkHold.Checked = False
+        txtHoldReason.Value = ""
+        txtTechnician.Value = txtTechnician.Attributes("data-Name")
         txtScreeningDate.Value = ""
         DRPcategory.Focus()
         txtRemarks.Value = ""
@@ -216,8 +218,8 @@ Partial Class BloodBank_REorPendingScreening
 
             If pendingScreeningBll.InsertReScreeningInfo(screenScreentningDto, "", Trim(Session("HoCode"))) = True Then
                 RunScript("ShowSuccess();" & "$('#btnRegistration').removeAttr('disabled');", False)
-                InitializeInfo()
                 clear()
+                InitializeInfo()
             Else
                 RunScript("ShowError('Warning','Sorry, Unable to save...Something went wrong ');", False)
                 RunScript("$('#btnRegistration').removeAttr('disabled');", True)
