@@ -228,6 +228,8 @@ Partial Class BloodBank_REorPendingScreening
         Catch ex As Exception
             Dim gen As New GenFunction
             gen.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Warning','Sorry, Unable to save...Something went wrong ');", False)
+            RunScript("$('#btnRegistration').removeAttr('disabled');", True)
         End Try
     End Sub
     Public Function validateData() As Boolean
