@@ -14,6 +14,8 @@ setup() {
         apt-get update
         DEBIAN_FRONTEND=noninteractive apt-get install -y $missing
     fi
+    # a socket lock left by a server that no longer runs stops the start when its PID now belongs to another process
+    pg_isready -q -h 127.0.0.1 || rm -f /var/run/postgresql/.s.PGSQL.*.lock
     service postgresql start
     su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname = 'bloodbank'\"" | grep -q 1 ||
         su postgres -c "psql -c \"CREATE ROLE bloodbank LOGIN PASSWORD 'bloodbank'\""
