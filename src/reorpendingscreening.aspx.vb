@@ -46,30 +46,30 @@ Partial Class BloodBank_REorPendingScreening
                 bagCode = Request("BagCode")
             End If
 
-            Dim dsLastBagSummary As New DataTable
-            Dim dtLastBag As New DataTable
+            Dim dtBag As New DataTable
+            Dim dtScreenings As New DataTable
             Dim objBB As New BloodBankBLL
             If Len(rackCode) > 0 And Len(rackname) > 0 And Len(bagCode) > 0 Then
-                dsLastBagSummary = objBB.RePendingScreeingBags(rackCode, DRPcategory.SelectedValue, "", Trim(Session("HoCode")), bagCode, "", "", "", "", "", "")
+                dtBag = objBB.RePendingScreeingBags(rackCode, DRPcategory.SelectedValue, "", Trim(Session("HoCode")), bagCode, "", "", "", "", "", "")
             End If
 
-            If dsLastBagSummary.Rows.Count > 0 Then
-                Dim LastbagNumbers As String = "Not Available"
-                dtLastBag = objBB.LastbagSummary(bagCode, Trim(Session("HoCode")))
-                If dtLastBag.Rows.Count > 0 Then
-                    LastbagNumbers = "Total Screening(s) : " & dtLastBag.Rows.Count.ToString & "<br><br>" & "Last Screen Date : " & dtLastBag.Rows(0)("LastSCreenDate").ToString
+            If dtBag.Rows.Count > 0 Then
+                Dim lastBagSummary As String = "Not Available"
+                dtScreenings = objBB.LastbagSummary(bagCode, Trim(Session("HoCode")))
+                If dtScreenings.Rows.Count > 0 Then
+                    lastBagSummary = "Total Screening(s) : " & dtScreenings.Rows.Count.ToString & "<br><br>" & "Last Screen Date : " & dtScreenings.Rows(0)("LastSCreenDate").ToString
                 End If
-                If Not IsDBNull(dsLastBagSummary.Rows(0)("ISSUESTATUS")) Then
-                    If dsLastBagSummary.Rows(0)("ISSUESTATUS") = "H" Then
+                If Not IsDBNull(dtBag.Rows(0)("ISSUESTATUS")) Then
+                    If dtBag.Rows(0)("ISSUESTATUS") = "H" Then
                         chkHold.Checked = True
-                        txtHoldReason.Value = dsLastBagSummary.Rows(0)("BCSD_REMARKS").ToString
+                        txtHoldReason.Value = dtBag.Rows(0)("BCSD_REMARKS").ToString
                     End If
                 End If
 
-                RunScript("InsertScreeingBags('" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("BagNo").ToString) & "','" & _
-                          HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("SegmentNo").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("LotNo").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("BloodGroupCode").ToString) & "', '" & _
-                          HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("BloodGroupName").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("BloodVolume").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("ComponentCode").ToString) & "','" & _
-                          HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("ComponetTypeCode").ToString) & "', '" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("ComponentName").ToString) & "', '" & HttpUtility.JavaScriptStringEncode(dsLastBagSummary.Rows(0)("ExpiryDate").ToString) & "', '" & LastbagNumbers & "');", True)
+                RunScript("InsertScreeingBags('" & HttpUtility.JavaScriptStringEncode(dtBag.Rows(0)("BagNo").ToString) & "','" & _
+                          HttpUtility.JavaScriptStringEncode(dtBag.Rows(0)("SegmentNo").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dtBag.Rows(0)("LotNo").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dtBag.Rows(0)("BloodGroupCode").ToString) & "', '" & _
+                          HttpUtility.JavaScriptStringEncode(dtBag.Rows(0)("BloodGroupName").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dtBag.Rows(0)("BloodVolume").ToString) & "','" & HttpUtility.JavaScriptStringEncode(dtBag.Rows(0)("ComponentCode").ToString) & "','" & _
+                          HttpUtility.JavaScriptStringEncode(dtBag.Rows(0)("ComponetTypeCode").ToString) & "', '" & HttpUtility.JavaScriptStringEncode(dtBag.Rows(0)("ComponentName").ToString) & "', '" & HttpUtility.JavaScriptStringEncode(dtBag.Rows(0)("ExpiryDate").ToString) & "', '" & lastBagSummary & "');", True)
 
             End If
 
@@ -187,36 +187,36 @@ Partial Class BloodBank_REorPendingScreening
                 End If
             End If
 
-            Dim screenScreentningDto As New BloodBankReScreeningDto
+            Dim screeningDto As New BloodBankReScreeningDto
             Dim pendingScreeningBll As New BloodBankBLL
             Dim gen As New GenFunction
 
-            screenScreentningDto.BagNo = hidBagNo.Value.Trim
+            screeningDto.BagNo = hidBagNo.Value.Trim
 
             Dim screeningDate As New DateTime
             If gen.ConvertToDate(txtScreeningDate.Value.Trim, screeningDate, "dd/MM/yyyy") = False Then
                 RunScript("ShowError('Warning','Invalid Screening Date ');", False)
                 Exit Sub
             Else
-                screenScreentningDto.ScreenDate = screeningDate
+                screeningDto.ScreenDate = screeningDate
             End If
             If chkScreeningOkay.Checked = True Then
-                screenScreentningDto.ScreenedStatus = "Y"
-                screenScreentningDto.Remarks = Nothing
+                screeningDto.ScreenedStatus = "Y"
+                screeningDto.Remarks = Nothing
 
             ElseIf chkScreeningNotOkay.Checked = True Then
-                screenScreentningDto.ScreenedStatus = "U"
-                screenScreentningDto.Remarks = "Bag Marked as unuseful on " & gen.GetDateString(Now.Date, "dd/MM/yyyy") & ", Reason : " & txtReason.Value.Trim
+                screeningDto.ScreenedStatus = "U"
+                screeningDto.Remarks = "Bag Marked as unuseful on " & gen.GetDateString(Now.Date, "dd/MM/yyyy") & ", Reason : " & txtReason.Value.Trim
             ElseIf chkHold.Checked = True Then
-                screenScreentningDto.ScreenedStatus = "H"
-                screenScreentningDto.Remarks = "Bag Marked as hold on " & gen.GetDateString(Now.Date, "dd/MM/yyyy") & ", Reason : " & txtHoldReason.Value.Trim
+                screeningDto.ScreenedStatus = "H"
+                screeningDto.Remarks = "Bag Marked as hold on " & gen.GetDateString(Now.Date, "dd/MM/yyyy") & ", Reason : " & txtHoldReason.Value.Trim
             End If
 
-            screenScreentningDto.User = Session("UserCode")
+            screeningDto.User = Session("UserCode")
 
             RunScript("$('#btnRegistration').attr('disabled', 'disabled');", True)
 
-            If pendingScreeningBll.InsertReScreeningInfo(screenScreentningDto, "", Trim(Session("HoCode"))) = True Then
+            If pendingScreeningBll.InsertReScreeningInfo(screeningDto, "", Trim(Session("HoCode"))) = True Then
                 RunScript("ShowSuccess();" & "$('#btnRegistration').removeAttr('disabled');", False)
                 clear()
                 InitializeInfo()
