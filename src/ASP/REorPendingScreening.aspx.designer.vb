@@ -10,7 +10,7 @@ Namespace ASP
 
         Private Shared initialized As Boolean
         Private Shared stringResource As Object
-        Private Shared fileDependencies As Object
+        Private Shared wrappedFileDependencies As Object
 
         <DebuggerNonUserCode()>
         Public Sub New()
@@ -20,15 +20,14 @@ Namespace ASP
                 Dim dependencies(1) As String
                 dependencies(0) = "~/BloodBank/REorPendingScreening.aspx"
                 dependencies(1) = "~/BloodBank/REorPendingScreening.aspx.vb"
-                fileDependencies = Me.GetWrappedFileDependencies(dependencies)
+                wrappedFileDependencies = Me.GetWrappedFileDependencies(dependencies)
                 initialized = True
             End If
         End Sub
 
         Protected Overrides ReadOnly Property SupportAutoEvents As Boolean
             Get
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Get
         End Property
 
@@ -1085,14 +1084,13 @@ Namespace ASP
             MyBase.FrameworkInitialize()
             Me.SetStringResourcePointer(stringResource, 0)
             __BuildControlTree(Me)
-            Me.AddWrappedFileDependencies(fileDependencies)
+            Me.AddWrappedFileDependencies(wrappedFileDependencies)
             Me.Request.ValidateInput()
         End Sub
 
         <DebuggerNonUserCode()>
         Public Overrides Function GetTypeHashCode() As Integer
-            Dim result As Integer = 2001224337
-            Return result
+            Return 2001224337
         End Function
 
         <DebuggerNonUserCode()>
